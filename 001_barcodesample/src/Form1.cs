@@ -842,10 +842,9 @@ namespace barcodesample
 			DataObject data = new DataObject();
 			Bitmap image1 = easeWinControl1.Picture;
 			data.SetData(DataFormats.Bitmap, true, image1);
-			// Passing true puts a copy on the system clipboard that stays after the program exits,
-			// which is why the bitmap can be disposed on the next line.
+			// Passing true asks for the data to stay after the program exits. The clipboard keeps
+			// this very bitmap and may read it only when it is pasted, so it is not disposed here.
 			Clipboard.SetDataObject(data, true);
-			image1.Dispose();
 		}
 
 		private void button_Createbarcode_Click(object sender, System.EventArgs e)

@@ -78,9 +78,9 @@ Partial Public Class Form1
         b = EaseWinControl1.Picture
         ' True lets a receiver ask for the bitmap in formats it can be converted to.
         data.SetData(DataFormats.Bitmap, True, b)
-        ' Passing True leaves the data on the clipboard after the application exits.
+        ' Passing True leaves the data on the clipboard after the application exits. The clipboard
+        ' keeps b itself and may read it only when it is pasted, so b is not disposed.
         Clipboard.SetDataObject(data, True)
-        b.Dispose()
     End Sub
 
     ''' <summary>

@@ -230,6 +230,7 @@ namespace EaseSoftBarcode
 						data = "0" + text;
 					if (symbologyID == Symbology.INDUSTRIAL_2_OF_5)
 						elements = string.Concat(("110" + string.Concat((text + check).Select(c => TwoOfFive[c - '0'])) + "101").Select(b => b + "0")).TrimEnd('0');
+					// Industrial 2 of 5 and Postnet draw their own elements; the format is for ZXing alone.
 					format = symbologyID == Symbology.MSI_PLESSEY ? BarcodeFormat.MSI : BarcodeFormat.ITF;
 					twoWidths = true;
 					break;

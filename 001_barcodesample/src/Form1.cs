@@ -815,7 +815,9 @@ namespace barcodesample
 				printDocument1.PrintPage+=new PrintPageEventHandler(PrintPageEventHandler);
 				printPreviewDialog1.Document=printDocument1;
 				printDocument1.DocumentName=" EaseSoft Barcode Print Test";
+				PrintController controller=printDocument1.PrintController;
 				printPreviewDialog1.ShowDialog();
+				printDocument1.PrintController=controller;
 			}
 			catch(Exception exp)
 			{

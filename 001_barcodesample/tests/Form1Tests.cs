@@ -209,31 +209,40 @@ namespace barcodesample.Tests
 			File.Delete(path);
 		}
 
+		// Presses PrintPreview and closes the dialog from a timer, after whileOpen has run.
+		void Preview(Action whileOpen)
+		{
+			var timer = new Timer { Interval = 500 };
+			timer.Tick += delegate
+			{
+				timer.Stop();
+				whileOpen();
+				Field<PrintPreviewDialog>("printPreviewDialog1").Close();
+			};
+			timer.Start();
+			Press("button_printpreview");
+		}
+
 		[Fact]
 		public void PrintPreview_ShowsThePageWithTheBarcodeAt40By100()
 		{
 			Create(8, "Preview");
 			Bitmap page = null;
-			var document = Field<PrintDocument>("printDocument1");
-			var timer = new Timer { Interval = 500 };
-			timer.Tick += delegate
+			Preview(delegate
 			{
-				timer.Stop();
-				var controller = document.PrintController;
+				var controller = Field<PrintDocument>("printDocument1").PrintController;
 				var preview = (PreviewPrintController)controller.GetType().GetField("underlyingController", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(controller);
 				page = new Bitmap(preview.GetPreviewPageInfo()[0].Image);
-				Field<PrintPreviewDialog>("printPreviewDialog1").Close();
-			};
-			timer.Start();
-			Press("button_printpreview");
+			});
 			// The page has a pixel for each hundredth of an inch; the bars begin 19 pixels into the picture.
 			Assert.Equal("Preview", Decode(page.Clone(new Rectangle(40, 100, 400, 300), page.PixelFormat)).Text);
 		}
 
 		[Fact]
-		public void Print_SendsThePageToTheDefaultPrinter()
+		public void Print_AfterAPreview_SendsThePageToTheDefaultPrinter()
 		{
 			Create(8, "Printed");
+			Preview(delegate { });
 			string folder = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF");
 			DateTime start = DateTime.Now.AddSeconds(-1);
 			Press("button_print");

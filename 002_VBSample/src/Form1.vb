@@ -58,7 +58,9 @@ Partial Public Class Form1
         AddHandler PrintDocument1.PrintPage, AddressOf Me.PrintPageEventHandler
         PrintPreviewDialog1.Document = PrintDocument1
         PrintDocument1.DocumentName = " EaseSoft Barcode Print Test"
+        Dim controller As PrintController = PrintDocument1.PrintController
         PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = controller
     End Sub
 
     Private Sub PrintPageEventHandler(ByVal obj As Object, ByVal ev As PrintPageEventArgs)

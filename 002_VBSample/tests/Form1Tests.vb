@@ -37,6 +37,19 @@ Public Class Form1Tests
         Return reader.Decode(picture)
     End Function
 
+    ' Presses PrintPreview and closes the dialog from a timer, after whileOpen has run.
+    Private Sub Preview(ByVal whileOpen As Action)
+        Dim timer As New Timer With {.Interval = 500}
+        AddHandler timer.Tick,
+            Sub()
+                timer.Stop()
+                whileOpen()
+                form.PrintPreviewDialog1.Close()
+            End Sub
+        timer.Start()
+        form.Button_Printpreview.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Start_OpensWithTheDesignerDefaultsAndTheControlInItsPanel()
         Dim defaults As New Dictionary(Of Control, String) From {
@@ -145,24 +158,21 @@ Public Class Form1Tests
     Public Sub PrintPreview_ShowsThePageWithTheBarcodeAt40By100()
         Create(8, "Preview")
         Dim page As Bitmap = Nothing
-        Dim timer As New Timer With {.Interval = 500}
-        AddHandler timer.Tick,
+        Preview(
             Sub()
-                timer.Stop()
                 Dim controller = form.PrintDocument1.PrintController
                 Dim preview As PreviewPrintController = controller.GetType().GetField("underlyingController", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(controller)
                 page = New Bitmap(preview.GetPreviewPageInfo()(0).Image)
-                form.PrintPreviewDialog1.Close()
-            End Sub
-        timer.Start()
-        form.Button_Printpreview.PerformClick()
+            End Sub)
         ' The page has a pixel for each hundredth of an inch; the bars begin 19 pixels into the picture.
         Assert.Equal("Preview", Decode(page.Clone(New Rectangle(40, 100, 400, 300), page.PixelFormat)).Text)
     End Sub
 
     <Fact>
-    Public Sub Print_SendsThePageToTheDefaultPrinter()
+    Public Sub Print_AfterAPreview_SendsThePageToTheDefaultPrinter()
         Create(8, "Printed")
+        Preview(Sub()
+                End Sub)
         Dim folder = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim start = DateTime.Now.AddSeconds(-1)
         form.Button_Print.PerformClick()

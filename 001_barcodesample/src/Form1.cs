@@ -798,7 +798,14 @@ namespace barcodesample
 					Format=System.Drawing.Imaging.ImageFormat.Bmp;
 						break;
 			}
-			easeWinControl1.Picture.Save(textBox_Path.Text,Format);
+			try
+			{
+				easeWinControl1.Picture.Save(textBox_Path.Text,Format);
+			}
+			catch(Exception exp)
+			{
+				MessageBox.Show(exp.Message);
+			}
 		}
 		private void PrintPageEventHandler(object obj, PrintPageEventArgs ev)
 		{

@@ -92,6 +92,22 @@ namespace barcodesample.Tests
 			return runs;
 		}
 
+		// Presses the button and closes from a timer the dialog that it opens, which it returns.
+		Form Dialog(string button)
+		{
+			Form opened = null;
+			var timer = new Timer { Interval = 500 };
+			timer.Tick += delegate
+			{
+				timer.Stop();
+				opened = Application.OpenForms.Cast<Form>().LastOrDefault(f => f != form && f.Visible);
+				opened?.Close();
+			};
+			timer.Start();
+			Press(button);
+			return opened;
+		}
+
 		[Fact]
 		public void Start_OpensWithTheDesignerDefaultsAndTheControlInItsPanel()
 		{
@@ -207,6 +223,15 @@ namespace barcodesample.Tests
 					Assert.Equal(new Size(240, 150), image.Size);
 			}
 			File.Delete(path);
+		}
+
+		[Fact]
+		public void Save_ToAFolderThatDoesNotExist_ShowsTheErrorAndTheWindowStaysOpen()
+		{
+			Press("button_Createbarcode");
+			Type("textBox_Path", Path.Combine(Path.GetTempPath(), "no such folder", "test.jpg"));
+			Assert.NotNull(Dialog("button_save"));
+			Assert.True(form.Visible);
 		}
 
 		// Presses PrintPreview and closes the dialog from a timer, after whileOpen has run.

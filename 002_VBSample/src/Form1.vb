@@ -51,7 +51,11 @@ Partial Public Class Form1
 
         ' The file is written in the chosen format whatever extension the path carries, so a
         ' ".jpg" path with Bmp selected holds bitmap data.
-        EaseWinControl1.Picture.Save(TextBox_Path.Text, ImageFormate)
+        Try
+            EaseWinControl1.Picture.Save(TextBox_Path.Text, ImageFormate)
+        Catch exp As Exception
+            MessageBox.Show(exp.Message)
+        End Try
     End Sub
 
     Private Sub Button_Printpreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Printpreview.Click

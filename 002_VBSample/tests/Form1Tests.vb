@@ -50,6 +50,21 @@ Public Class Form1Tests
         form.Button_Printpreview.PerformClick()
     End Sub
 
+    ' Presses the button and closes from a timer the dialog that it opens, which it returns.
+    Private Function Dialog(ByVal button As Button) As Form
+        Dim opened As Form = Nothing
+        Dim timer As New Timer With {.Interval = 500}
+        AddHandler timer.Tick,
+            Sub()
+                timer.Stop()
+                opened = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot form AndAlso f.Visible)
+                opened?.Close()
+            End Sub
+        timer.Start()
+        button.PerformClick()
+        Return opened
+    End Function
+
     <Fact>
     Public Sub Start_OpensWithTheDesignerDefaultsAndTheControlInItsPanel()
         Dim defaults As New Dictionary(Of Control, String) From {
@@ -152,6 +167,14 @@ Public Class Form1Tests
             End Using
         Next
         IO.File.Delete(path)
+    End Sub
+
+    <Fact>
+    Public Sub Save_ToAFolderThatDoesNotExist_ShowsTheErrorAndTheWindowStaysOpen()
+        form.Button_Create.PerformClick()
+        form.TextBox_Path.Text = IO.Path.Combine(IO.Path.GetTempPath(), "no such folder", "test.jpg")
+        Assert.NotNull(Dialog(form.Button_Save))
+        Assert.True(form.Visible)
     End Sub
 
     <Fact>

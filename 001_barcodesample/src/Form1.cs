@@ -819,6 +819,7 @@ namespace barcodesample
 		{
 			try
 			{
+				printDocument1.PrintPage-=new PrintPageEventHandler(PrintPageEventHandler);
 				printDocument1.PrintPage+=new PrintPageEventHandler(PrintPageEventHandler);
 				printPreviewDialog1.Document=printDocument1;
 				printDocument1.DocumentName=" EaseSoft Barcode Print Test";
@@ -836,6 +837,7 @@ namespace barcodesample
 		{
 			try
 			{
+				printDocument1.PrintPage-=new PrintPageEventHandler(PrintPageEventHandler);
 				printDocument1.PrintPage+=new PrintPageEventHandler(PrintPageEventHandler);
 				printDocument1.DocumentName=" EaseSoft Barcode Print Test";
 				printDocument1.Print();

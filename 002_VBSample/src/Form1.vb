@@ -59,6 +59,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button_Printpreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Printpreview.Click
+        RemoveHandler PrintDocument1.PrintPage, AddressOf Me.PrintPageEventHandler
         AddHandler PrintDocument1.PrintPage, AddressOf Me.PrintPageEventHandler
         PrintPreviewDialog1.Document = PrintDocument1
         PrintDocument1.DocumentName = " EaseSoft Barcode Print Test"
@@ -73,6 +74,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Print.Click
+        RemoveHandler PrintDocument1.PrintPage, AddressOf Me.PrintPageEventHandler
         AddHandler PrintDocument1.PrintPage, AddressOf Me.PrintPageEventHandler
         PrintDocument1.DocumentName = " EaseSoft Barcode Print Test"
         PrintDocument1.Print()

@@ -77,7 +77,11 @@ Partial Public Class Form1
         RemoveHandler PrintDocument1.PrintPage, AddressOf Me.PrintPageEventHandler
         AddHandler PrintDocument1.PrintPage, AddressOf Me.PrintPageEventHandler
         PrintDocument1.DocumentName = " EaseSoft Barcode Print Test"
-        PrintDocument1.Print()
+        Try
+            PrintDocument1.Print()
+        Catch exp As Exception
+            MessageBox.Show(exp.Message)
+        End Try
     End Sub
 
     Private Sub Button_Copytoclipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Copytoclipboard.Click

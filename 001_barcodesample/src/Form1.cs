@@ -954,7 +954,7 @@ namespace barcodesample
 					FontSize=System.Convert.ToInt32(textBox_Fontsize.Text);
 					// If the chosen family is not installed, System.Drawing substitutes a default
 					// family instead of failing.
-					this.easeWinControl1.Font=new Font(comboBox_Fontname.Text,FontSize);
+					this.easeWinControl1.Font=new Font(comboBox_Fontname.Text.Split(',')[0],FontSize);
 			
 					this.easeWinControl1.Ratio=System.Convert.ToInt32(textBox_Ratio.Text);
 					

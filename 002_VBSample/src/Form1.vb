@@ -168,7 +168,7 @@ Partial Public Class Form1
         ' every case.
         Try
             FontSize = Convert.ToInt32(TextBox_Fontsize.Text)
-            EaseWinControl1.Font = New System.Drawing.Font(ComboBox_Fontname.Text, FontSize)
+            EaseWinControl1.Font = New System.Drawing.Font(ComboBox_Fontname.Text.Split(","c)(0), FontSize)
             EaseWinControl1.Ratio = Convert.ToInt32(TextBox_Ratio.Text)
             EaseWinControl1.ResolutionDPI = Convert.ToInt32(TextBox_Resolutiondpi.Text)
             EaseWinControl1.Height = Convert.ToInt32(TextBox_Height.Text)

@@ -812,7 +812,7 @@ namespace barcodesample
 			Graphics gh=ev.Graphics;
 			// Draws at the image's own size, offset 40 across and 100 down in the page's graphics
 			// units.
-			gh.DrawImage(easeWinControl1.Picture,40+0,100+0);
+			gh.DrawImage(easeWinControl1.Picture,40,100);
 		}
 
 		private void button_printpreview_Click(object sender, System.EventArgs e)

@@ -22,7 +22,7 @@ Partial Public Class Form1
         Application.Run(New Form1())
     End Sub
 
-    Private Sub TextBox15_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_Resolutiondpi.TextChanged
+    Private Sub TextBox_Resolutiondpi_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_Resolutiondpi.TextChanged
 
     End Sub
 
